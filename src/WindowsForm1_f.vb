@@ -33,7 +33,7 @@ Public Class WindowsForm1_f
             ' since its Length is read.
             If a <> Application.ExecutablePath Then ReDim Preserve ALL_ARGUMENTS_APPLICATIONS(ALL_ARGUMENTS_APPLICATIONS.Length) : ALL_ARGUMENTS_APPLICATIONS(ALL_ARGUMENTS_APPLICATIONS.Length - 1) = a
         Next
-        System.Windows.Forms.Application.Run(New WindowsForm1_f)
+        System.Windows.Forms.Application.Run(WindowsForm1)
     End Sub
 
     Public Sub WindowsForm1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
