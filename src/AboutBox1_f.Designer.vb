@@ -4,14 +4,12 @@ Partial Class AboutBox1_f
     Public WithEvents labelTitre As System.Windows.Forms.Label
     Public WithEvents labelVersion As System.Windows.Forms.Label
     Public WithEvents labelSociete As System.Windows.Forms.Label
-    Public WithEvents labelCopyright As System.Windows.Forms.Label
     Public WithEvents okButton As System.Windows.Forms.Button
     Private Sub InitializeComponent()
         Me.pictureBox1 = New System.Windows.Forms.PictureBox()
         Me.labelTitre = New System.Windows.Forms.Label()
         Me.labelVersion = New System.Windows.Forms.Label()
         Me.labelSociete = New System.Windows.Forms.Label()
-        Me.labelCopyright = New System.Windows.Forms.Label()
         Me.okButton = New System.Windows.Forms.Button()
         Me.SuspendLayout
         '
@@ -36,11 +34,6 @@ Partial Class AboutBox1_f
         Me.labelSociete.Location = New System.Drawing.Point(144, 68)
         Me.labelSociete.Size = New System.Drawing.Size(220, 20)
         '
-        'labelCopyright
-        '
-        Me.labelCopyright.Location = New System.Drawing.Point(144, 96)
-        Me.labelCopyright.Size = New System.Drawing.Size(220, 20)
-        '
         'okButton
         '
         Me.okButton.DialogResult = System.Windows.Forms.DialogResult.OK
@@ -53,7 +46,7 @@ Partial Class AboutBox1_f
         Me.AcceptButton = Me.okButton
         Me.CancelButton = Me.okButton
         Me.ClientSize = New System.Drawing.Size(376, 175)
-        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.pictureBox1, Me.labelTitre, Me.labelVersion, Me.labelSociete, Me.labelCopyright, Me.okButton})
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.pictureBox1, Me.labelTitre, Me.labelVersion, Me.labelSociete, Me.okButton})
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = false
         Me.MinimizeBox = false

@@ -10,7 +10,6 @@ Public Class AboutBox1_f
             labelTitre.Text = My.Application.Info.ProductName
             labelVersion.Text = "Version " & My.Application.Info.Version.ToString
             labelSociete.Text = My.Application.Info.CompanyName
-            labelCopyright.Text = My.Application.Info.Copyright
             pictureBox1.Image = PZ_Splash
         Catch ex As Exception
             MessageBox.Show(ex.Message, "PowerZallpaper", MessageBoxButtons.OK, MessageBoxIcon.Error)
