@@ -58,6 +58,8 @@ Public Class WindowsForm1_f
             Else
                 'Sinon créer fichier 'files.dat'
                 My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\" & "files.dat", Nothing, False)
+                'La liste est alors celle du fichier vide : une seule ligne, vide
+                Liste_Fichiers = New Object() {""}
             End If
             'Boucle de vérification du fichier 'config.dat'
             Do

@@ -40,6 +40,8 @@ Public Class TrayFormTests
     Public Sub First_start_writes_defaults_and_Run_value()
         Effacer()
         File.Delete(IO.Path.Combine(Dossier, "first"))
+        ' As a new process has it, before any list is read.
+        Liste_Fichiers = New Object() {}
         WindowsForm1.WindowsForm1_Load(Nothing, Nothing)
         ' Hiding the icon closes the first-start balloon here, not in a finalizer that would hang.
         WindowsForm1.notifyIcon1.Visible = False
@@ -48,6 +50,8 @@ Public Class TrayFormTests
         Assert.Equal({"True", "10", "True"}, File.ReadAllLines(IO.Path.Combine(Dossier, "config.dat")))
         Assert.Equal(IO.Path.Combine(Dossier, "PowerZallpaper.exe"), Microsoft.Win32.Registry.GetValue(Cle_Run, "PowerZallpaper", Nothing).Replace("\", "/"))
         Assert.Equal(600000, WindowsForm1.timer1.Interval)
+        ' With no photo listed yet, a tick changes nothing and shows no error box.
+        Assert.Null(Fermer_Modale(Sub() WindowsForm1.timer1_Tick(Nothing, Nothing)))
     End Sub
 
     <Fact>
