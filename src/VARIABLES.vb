@@ -1,4 +1,4 @@
-Module VARIABLES_AZERTY_ABCDE_ALPHA_BETA_DELTA_VELLANIA_VARIABLES
+Module VARIABLES
     ''' <summary>
     ''' Empty arrays rather than Nothing, so Length is 0 and loops over them run zero times before
     ''' anything is loaded.
@@ -67,7 +67,7 @@ Module VARIABLES_AZERTY_ABCDE_ALPHA_BETA_DELTA_VELLANIA_VARIABLES
 End Module
 
 
-Module VARIABLES_AZERTY_ABCDE_ALPHA_BETA_DELTA_FORMS_VELLANIA_VARIABLES
+Module FORMULAIRES
 
     ''' <summary>
     ''' Each form is created once and shared by every caller, so state left on it carries over
