@@ -12,11 +12,9 @@ Module VARIABLES
     ''' </summary>
     Public ordinateur_portable_allumé As System.Drawing.Image = My.Resources.ordinateur_portable_allumé
     Public PZ_Splash As System.Drawing.Image = My.Resources.PZ_Splash
-    Public Tmps2
     ''' <summary>
     ''' With no As clause these fields are Object and hold Nothing until first assigned.
     ''' </summary>
-    Public Tmps
     Public Option_Temps
     Public Option_Demarrage_Automatique
     Public Option_Changer_Automatiquement

@@ -25,7 +25,6 @@ Public Class WindowsForm1_f
             End
         End If
         My.Resources.Culture = Globalization.CultureInfo.InvariantCulture
-        My.Resources.Culture = My.Resources.Culture
         ' This must run before any window is created, or Windows Forms throws.
         System.Windows.Forms.Application.SetCompatibleTextRenderingDefault(false)
         For Each a As String In Environment.GetCommandLineArgs
@@ -125,7 +124,7 @@ Public Class WindowsForm1_f
             Fichier_Existe = My.Computer.FileSystem.FileExists(Application.StartupPath & "\" & "index.html")
             If Fichier_Existe = True Then
                 Process.Start(Application.StartupPath & "\" & "index.html")
-            Else : MessageBox.Show("Impossible de trouver le fichier '" & Application.StartupPath & "\" & "index.html' sur votre ordinateur. Veuillez réinstaller PowerZallpaper.", "PowerZallpaper", MessageBoxButtons.OK, MessageBoxIcon.Error).ToString()
+            Else : MessageBox.Show("Impossible de trouver le fichier '" & Application.StartupPath & "\" & "index.html' sur votre ordinateur. Veuillez réinstaller PowerZallpaper.", "PowerZallpaper", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "PowerZallpaper", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -162,7 +161,7 @@ Public Class WindowsForm1_f
                 ' wallpaper unchanged.
                 If Fichier_Existe = True Then
                     'Change le fond d'écran
-                    Tmps = SystemParametersInfoA(20, 0, Nom_Fichier, 1)
+                    SystemParametersInfoA(20, 0, Nom_Fichier, 1)
                 End If
             End If
         Catch ex As Exception
