@@ -40,43 +40,43 @@ Public Class WindowsForm1_f
             'Cache le formulaire principal
             Visible = False
             'Vérifie si le fichier 'first' (indiquant le premier démarrage) existe
-            Fichier_Existe = My.Computer.FileSystem.FileExists(Application.StartupPath & "\" & "first")
+            Fichier_Existe = My.Computer.FileSystem.FileExists(Application.StartupPath & "\first")
             'Crée le fichier 'first' s'il n'existe pas et affiche l'infobulle
-            If Fichier_Existe = False Then My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\" & "first", Nothing, False) : notifyIcon1.ShowBalloonTip(60000)
+            If Fichier_Existe = False Then My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\first", Nothing, False) : notifyIcon1.ShowBalloonTip(60000)
             'Vérifie si le fichier 'files.dat' existe
-            Fichier_Existe = My.Computer.FileSystem.FileExists(Application.StartupPath & "\" & "files.dat")
+            Fichier_Existe = My.Computer.FileSystem.FileExists(Application.StartupPath & "\files.dat")
             'S'il existe, lit le fichier et créer un tableau contenant la liste des photos
             If Fichier_Existe = True Then
                 ' Both files are read with the system ANSI code page, so they must be written with
                 ' that same encoding.
-                Files_Dat = My.Computer.FileSystem.ReadAllText(Application.StartupPath & "\" & "files.dat", System.Text.Encoding.Default)
+                Files_Dat = My.Computer.FileSystem.ReadAllText(Application.StartupPath & "\files.dat", System.Text.Encoding.Default)
                 ' Split receives a String where it expects Char(), so only its first character,
                 ' the carriage return, separates items. Every item after the first keeps a leading
                 ' line feed, which the TrimStart(vbLf) calls remove.
-                Liste_Fichiers = Files_Dat.Split("" & Environment.NewLine & "")
+                Liste_Fichiers = Files_Dat.Split(Environment.NewLine)
             Else
                 'Sinon créer fichier 'files.dat'
-                My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\" & "files.dat", Nothing, False)
+                My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\files.dat", Nothing, False)
                 'La liste est alors celle du fichier vide : une seule ligne, vide
                 Liste_Fichiers = New Object() {""}
             End If
             'Boucle de vérification du fichier 'config.dat'
             Do
                 'Vérifie si le fichier 'config.dat' existe
-                Fichier_Existe = My.Computer.FileSystem.FileExists(Application.StartupPath & "\" & "config.dat")
+                Fichier_Existe = My.Computer.FileSystem.FileExists(Application.StartupPath & "\config.dat")
                 'S'il existe, lit le fichier et créer un tableau contenant la liste des options
                 If Fichier_Existe = True Then
                     ' After defaults are written, the loop runs again and reads them back. It
                     ' leaves only once config.dat has been read, and the Run key is written only
                     ' when the file was missing.
-                    Config_Dat = My.Computer.FileSystem.ReadAllText(Application.StartupPath & "\" & "config.dat", System.Text.Encoding.Default)
-                    Liste_Options = Config_Dat.Split("" & Environment.NewLine & "")
+                    Config_Dat = My.Computer.FileSystem.ReadAllText(Application.StartupPath & "\config.dat", System.Text.Encoding.Default)
+                    Liste_Options = Config_Dat.Split(Environment.NewLine)
                     Exit Do
                 Else
                     'Sinon créer fichier 'config.dat' et le remplir avec les options par défaut
-                    My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\" & "config.dat", "True" & Environment.NewLine & "10" & Environment.NewLine & "True", False)
+                    My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\config.dat", "True" & Environment.NewLine & "10" & Environment.NewLine & "True", False)
                     'Ajouter le programme dans la base de registres pour qu'il démarre automatiquement à l'ouverture
-                    My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "PowerZallpaper", Application.StartupPath & "\" & "PowerZallpaper.exe")
+                    My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "PowerZallpaper", Application.StartupPath & "\PowerZallpaper.exe")
                 End If
             Loop
             'On met les infos du tableau contenant la liste des options dans les bonnes variables
@@ -121,10 +121,10 @@ Public Class WindowsForm1_f
     Public Sub aideToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles aideToolStripMenuItem.Click
         Try
             'Vérifie si le fichier 'index.html' existe et l'ouvre
-            Fichier_Existe = My.Computer.FileSystem.FileExists(Application.StartupPath & "\" & "index.html")
+            Fichier_Existe = My.Computer.FileSystem.FileExists(Application.StartupPath & "\index.html")
             If Fichier_Existe = True Then
-                Process.Start(Application.StartupPath & "\" & "index.html")
-            Else : MessageBox.Show("Impossible de trouver le fichier '" & Application.StartupPath & "\" & "index.html' sur votre ordinateur. Veuillez réinstaller PowerZallpaper.", "PowerZallpaper", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Process.Start(Application.StartupPath & "\index.html")
+            Else : MessageBox.Show("Impossible de trouver le fichier '" & Application.StartupPath & "\index.html' sur votre ordinateur. Veuillez réinstaller PowerZallpaper.", "PowerZallpaper", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "PowerZallpaper", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -154,9 +154,9 @@ Public Class WindowsForm1_f
                 'Génère un nombre aléatoire compris entre 0 et le nombre de fichiers (-1)
                 Randomize() : Nbr_Aleatoire = Int((Liste_Fichiers.Length - 1) * Rnd())
                 'Définie l'image de fond à utilisée
-                Nom_Fichier = "" & Liste_Fichiers(Nbr_Aleatoire) & "" : Nom_Fichier = Nom_Fichier.TrimStart(vbLf)
+                Nom_Fichier = Liste_Fichiers(Nbr_Aleatoire) : Nom_Fichier = Nom_Fichier.TrimStart(vbLf)
                 'Vérifie si le fichier existe avant de changer le fond d'écran
-                Fichier_Existe = My.Computer.FileSystem.FileExists("" & Nom_Fichier & "")
+                Fichier_Existe = My.Computer.FileSystem.FileExists(Nom_Fichier)
                 ' Listed paths that no longer exist are skipped. That tick then leaves the
                 ' wallpaper unchanged.
                 If Fichier_Existe = True Then
