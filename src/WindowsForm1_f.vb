@@ -10,13 +10,13 @@ Public Class WindowsForm1_f
     <STAThread()>
     Public Shared Sub Main()
         System.Windows.Forms.Application.EnableVisualStyles()
-        Dim i As Boolean
+        Dim Instance_Trouvee As Boolean
         For Each P As Process In Process.GetProcesses
             If P.ProcessName = "PowerZallpaper" Then
                 ' The current process is in the list too. If another instance runs, a second match
                 ' is found and this one kills itself. Only exact process names "PowerZallpaper"
                 ' count.
-                If i = True Then Process.GetCurrentProcess.Kill() Else i = True
+                If Instance_Trouvee = True Then Process.GetCurrentProcess.Kill() Else Instance_Trouvee = True
             End If
         Next
         If My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\NET Framework Setup\NDP\v3.5", "Version", Nothing) Is Nothing Then
@@ -90,9 +90,9 @@ Public Class WindowsForm1_f
             Option_Temps = Option_Temps.TrimStart(vbLf)
             Option_Demarrage_Automatique = Option_Demarrage_Automatique.TrimStart(vbLf)
             'On change l'intervalle du Timer en fonction de la valeur dans le fichier 'config.dat'
-            Timer1.Interval = Option_Temps * 60000
+            timer1.Interval = Option_Temps * 60000
             'Si l'option 'Changer Automatiquement' est cochée, lancer le Timer
-            If Option_Changer_Automatiquement = True Then Timer1.Start()
+            If Option_Changer_Automatiquement = True Then timer1.Start()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "PowerZallpaper", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
